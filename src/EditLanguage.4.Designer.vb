@@ -1,0 +1,4 @@
+Partial Class EditLanguage
+    Inherits System.Windows.Forms.Form
+
+End Class
