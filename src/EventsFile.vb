@@ -265,6 +265,23 @@ Partial Public Class EventsFile
 
     End Sub
 
+    ''' <summary>
+    ''' Add a month's report to the tray menu, under the Header item that the first call after the
+    ''' menu is cleared creates. Returns True once the item is added.
+    ''' </summary>
+    Public Function AddMonth(ByVal OutputType As String, ByVal Year As String, ByVal Month As String, ByVal Header As String) As Boolean
+        Dim HeaderItem As ToolStripMenuItem = TimeLogger.NotifyIconContextMenu.Items(Header)
+        If HeaderItem Is Nothing Then
+            HeaderItem = New ToolStripMenuItem(Header)
+            HeaderItem.Name = Header
+            TimeLogger.NotifyIconContextMenu.Items.Add(HeaderItem)
+        End If
+        Dim MonthItem As New ToolStripMenuItem(GetMonthInText(Month) & " " & Year, Nothing, AddressOf TimeLogger.ClickHandler)
+        MonthItem.Name = TimeLogger.File.Directory & Year & "-" & Format(CInt(Month), "00") & "." & OutputType
+        HeaderItem.DropDownItems.Add(MonthItem)
+        Return True
+    End Function
+
 #End Region
 
 #Region " Methods - public - AddYear"

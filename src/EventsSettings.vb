@@ -162,7 +162,7 @@ Public Class EventsSettings
         Timelogger.tbxLogText.BackColor = Timelogger.Setting.BackgroundColor
         Timelogger.lblLastSavedText.BackColor = Timelogger.Setting.BackgroundColor
         BackgroundImage = "SteelBase" & theBackgroundColor & ".png"
-        BackgroundImagepath = Timelogger.File.PathApplication & "\Resources\" & BackgroundImage
+        BackgroundImagepath = IO.Path.Combine(Timelogger.File.PathApplication, "Resources", BackgroundImage)
         Timelogger.BackgroundImage = System.Drawing.Image.FromFile(BackgroundImagepath)
     End Sub
     ''' <summary>

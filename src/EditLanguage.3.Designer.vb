@@ -1,4 +1,0 @@
-Partial Class EditLanguage
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,0 +1,82 @@
+Imports System.Reflection
+
+''' <summary>
+''' What the tests share: starting the program in this process as a new user, closing it, pumping
+''' its messages, closing and recording the message boxes it shows, and checks.
+''' </summary>
+Module Helpers
+    Friend ReadOnly Property MainForm As Global.TimeLogger.Timelogger
+        Get
+            Return Global.TimeLogger.My.Forms.Timelogger
+        End Get
+    End Property
+
+    Friend ReadOnly Property UserFolder As String
+        Get
+            Return New Global.TimeLogger.File().PathUser
+        End Get
+    End Property
+
+    Friend ReadOnly Property LogFolder As String
+        Get
+            Return Path.Combine(UserFolder, "Logfiles")
+        End Get
+    End Property
+
+    ''' <summary>Shows the main form, as the program's start does, for a user with no files yet.</summary>
+    Friend Function StartProgram(Optional ByVal Settings As Dictionary(Of String, String) = Nothing) As Global.TimeLogger.Timelogger
+        If Directory.Exists(UserFolder) Then Directory.Delete(UserFolder, True)
+        If Settings IsNot Nothing Then
+            Directory.CreateDirectory(UserFolder)
+            Dim Doc As New Xml.XmlDocument
+            Doc.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SettingsFile.xml"))
+            For Each Setting In Settings
+                Doc.SelectSingleNode("/TimeloggerSettings/" & Setting.Key & "/value").InnerText = Setting.Value
+            Next
+            Doc.Save(Path.Combine(UserFolder, "SettingsFile.xml"))
+        End If
+        MainForm.Show()
+        Pump()
+        Return MainForm
+    End Function
+
+    Friend Sub CloseProgram()
+        For Each OpenForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            OpenForm.Dispose()
+        Next
+        Pump()
+    End Sub
+
+    Friend Sub Pump(Optional ByVal Milliseconds As Integer = 200)
+        Dim Until As DateTime = Now.AddMilliseconds(Milliseconds)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While Now < Until
+    End Sub
+
+    ''' <summary>Runs Action, closing each message box it shows; returns their captions and texts.</summary>
+    Friend Function MessageBoxes(ByVal Action As Action) As List(Of String)
+        Dim Shown As New List(Of String)
+        Dim Closer As New Timer With {.Interval = 100}
+        AddHandler Closer.Tick, Sub()
+                                    For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                        Dim Text As FieldInfo = Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                        Shown.Add(Box.Text & ": " & CStr(Text.GetValue(Box)))
+                                        Box.Close()
+                                    Next
+                                End Sub
+        Closer.Start()
+        Try
+            Action()
+            Pump()
+        Finally
+            Closer.Dispose()
+        End Try
+        Return Shown
+    End Function
+
+    Friend Sub Check(ByVal Condition As Boolean, ByVal Message As String)
+        If Not Condition Then Throw New Exception(Message)
+    End Sub
+End Module
