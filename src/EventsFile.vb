@@ -492,7 +492,7 @@ Partial Public Class EventsFile
             Do While Not AddMonth(OutputType, ThisYear, FirstDayThisMonth.Month.ToString, TimeLogger.Texts.MenuTextLogfiles) : Loop
             ' Walks backwards one month per call and stops at the first month with no output file.
             ' The month is passed zero-padded, for example "09".
-            CheckFiles(LastYear, LastMonth, UCase(OutputType))
+            CheckFiles(LastYear, LastMonth, OutputType)
         End If
         texts = Nothing
     End Sub
@@ -697,9 +697,9 @@ Partial Public Class EventsFile
                     ' Month attributes must be numeric, or CInt throws and the loop stops in the
                     ' Catch.
                     If CInt(TheMonth) < 10 Then
-                        strTempFileName = TheYear & "-0" & TheMonth
+                        TimeLogger.File.FileName = TheYear & "-0" & TheMonth & "."
                     Else
-                        strTempFileName = TheYear & "-" & TheMonth
+                        TimeLogger.File.FileName = TheYear & "-" & TheMonth & "."
                     End If
 
                     Select Case Type
@@ -712,7 +712,7 @@ Partial Public Class EventsFile
 
             Loop
 
-            strTempFileName = strTempFileName
+            TimeLogger.File.FileName = strTempFileName & "."
 
             ' The menu is rebuilt once, after all months are written.
             TimeLogger.BuildMenu(Type)

@@ -254,6 +254,7 @@ Partial Class Timelogger
             ExitMenuItem.Name = "Exit"
             AddHandler ExitMenuItem.Click, AddressOf ExitToolStripMenuItem_Click
             NotifyIconContextMenu.Items.Add(ExitMenuItem)
+            NotifyIconContextMenu.Show(Control.MousePosition)
         End If
         EventsFile = Nothing
     End Sub
@@ -523,8 +524,8 @@ Partial Class Timelogger
 
             For Count = 0 To FileArray.Count - 1
                 TempArray.Add(FileArray.Item(Count))
-                If IsNumeric(FileArray.Item(Count).Substring(FileArray.Item(Count).LastIndexOf("\") + 1).Substring(0, 4)) And Not TempYearArray.Contains(FileArray.Item(Count).Substring(FileArray.Item(Count).LastIndexOf("\") + 1).Substring(0, 4)) Then
-                    TempYearArray.Add(FileArray.Item(Count).Substring(FileArray.Item(Count).LastIndexOf("\") + 1).Substring(0, 4))
+                If IsNumeric(IO.Path.GetFileName(FileArray.Item(Count)).Substring(0, 4)) And Not TempYearArray.Contains(IO.Path.GetFileName(FileArray.Item(Count)).Substring(0, 4)) Then
+                    TempYearArray.Add(IO.Path.GetFileName(FileArray.Item(Count)).Substring(0, 4))
                 End If
             Next
             TempYearArray.Sort()
@@ -582,7 +583,7 @@ Partial Class Timelogger
                 YearMenuItem = New ToolStripMenuItem(tmpYear)
                 YearMenuItem.Name = Type & tmpYear
                 For Each tmpFileName In TempArray
-                    tmpfilename2 = tmpFileName.Substring(tmpFileName.LastIndexOf("\") + 1)
+                    tmpfilename2 = IO.Path.GetFileName(tmpFileName)
                     tmpFilenameMonths = tmpfilename2.Substring(0, tmpfilename2.LastIndexOf("."))
                     Dim CurrentMenuItem As New ToolStripMenuItem(Texts.MenuTextCurrent, Nothing, AddressOf ClickHandler)
                     CurrentMenuItem.Name = tmpFileName
@@ -613,7 +614,7 @@ Partial Class Timelogger
 
                 TempArray.Reverse()
                 For Each tmpFileName In TempArray
-                    tmpfilename2 = tmpFileName.Substring(tmpFileName.LastIndexOf("\") + 1)
+                    tmpfilename2 = IO.Path.GetFileName(tmpFileName)
                     tmpFilenameMonths = tmpfilename2.Substring(0, tmpfilename2.LastIndexOf("."))
                     If IsNumeric(tmpFilenameMonths.Substring(tmpFilenameMonths.IndexOf("-") + 1, 2)) Then
                         tmpMonthName = EventsFile.GetMonthInText(CInt(tmpFilenameMonths.Substring(tmpFilenameMonths.IndexOf("-") + 1, 2)))

@@ -76,6 +76,28 @@ Module Helpers
         Return Shown
     End Function
 
+    ''' <summary>Raises an event of a control or component as Windows Forms does, through its On... method.</summary>
+    Friend Sub Raise(ByVal Target As Object, ByVal Method As String, ByVal Args As EventArgs)
+        Target.GetType().GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {Args.GetType()}, Nothing).Invoke(Target, {Args})
+        Pump()
+    End Sub
+
+    Friend Function LogXml() As Xml.XmlDocument
+        Dim Doc As New Xml.XmlDocument
+        Doc.Load(Path.Combine(UserFolder, "Log.xml"))
+        Return Doc
+    End Function
+
+    Friend Function Entries(ByVal Day As Date) As List(Of String)
+        Return LogXml().SelectNodes("//Day[@date=""" & Day.ToString("yyyy-MM-dd") & """]/Log").Cast(Of Xml.XmlNode)().Select(Function(n) n.InnerText).ToList()
+    End Function
+
+    Friend Function SavedSetting(ByVal Name As String) As String
+        Dim Doc As New Xml.XmlDocument
+        Doc.Load(Path.Combine(UserFolder, "SettingsFile.xml"))
+        Return Doc.SelectSingleNode("/TimeloggerSettings/" & Name & "/value").InnerText
+    End Function
+
     Friend Sub Check(ByVal Condition As Boolean, ByVal Message As String)
         If Not Condition Then Throw New Exception(Message)
     End Sub
