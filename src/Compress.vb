@@ -44,7 +44,7 @@ Public Class Compress
         For Each strLogFile As String In objReader
             ' The name without folder, prefix and ".xml" must start with yyyyMMdd. A shorter name
             ' makes Substring throw, and the whole run ends in the Catch.
-            sLine = strLogFile.Replace(Timelogger.File.PathUser & "\Backup\" & FilePart, "").Replace(".xml", "")
+            sLine = IO.Path.GetFileName(strLogFile).Replace(FilePart, "").Replace(".xml", "")
             year = sLine.Substring(0, 4)
             month = sLine.Substring(4, 2)
             day = sLine.Substring(6, 2)
@@ -54,16 +54,16 @@ Public Class Compress
             If dateRow <= DateAdd(DateInterval.Day, (-1 * Timelogger.Setting.ZipDays), Now) And Not dateRow = GreatestDate Then
                 If Type = "Log" Then
                     ' Any entry with the same name is removed before AddFile adds the file again.
-                    CheckIfZipContainsFile(strLogFile.Substring(strLogFile.LastIndexOf("\") + 1), "Logfiles")
+                    CheckIfZipContainsFile(IO.Path.GetFileName(strLogFile), "Logfiles")
                 Else
-                    CheckIfZipContainsFile(strLogFile.Substring(strLogFile.LastIndexOf("\") + 1), "Settings")
+                    CheckIfZipContainsFile(IO.Path.GetFileName(strLogFile), "Settings")
                 End If
             End If
         Next          
 
             zip = ZipFile.Read(File)
             For Each strLogFile As String In objReader
-                sLine = strLogFile.Replace(Timelogger.File.PathUser & "\Backup\" & FilePart, "").Replace(".xml", "")
+                sLine = IO.Path.GetFileName(strLogFile).Replace(FilePart, "").Replace(".xml", "")
                 year = sLine.Substring(0, 4)
                 month = sLine.Substring(4, 2)
                 day = sLine.Substring(6, 2)
@@ -150,7 +150,7 @@ Public Class Compress
         Dim AddToZip As New Hashtable
         
         For Each strLogFile As String In objReader
-            sLine = strLogFile.Replace(Timelogger.File.PathUser & "\Backup\" & Prefix, "").Replace(".xml", "")
+            sLine = IO.Path.GetFileName(strLogFile).Replace(Prefix, "").Replace(".xml", "")
             year = sLine.Substring(0, 4)
             month = sLine.Substring(4, 2)
             day = sLine.Substring(6, 2)

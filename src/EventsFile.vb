@@ -40,7 +40,7 @@ Partial Public Class EventsFile
 
         If My.Computer.FileSystem.DirectoryExists(TimeLogger.File.PathUser & "\Backup") Then
             For Each BackupFile In My.Computer.FileSystem.GetFiles(TimeLogger.File.PathUser & "\Backup")
-                BackupFile = Replace(BackupFile, TimeLogger.File.PathUser & "\Backup\", "")
+                BackupFile = IO.Path.GetFileName(BackupFile)
                 BackupFile = Replace(BackupFile, ".xml", "")
                 BackupFile = Replace(BackupFile, "log_", "")
                 ' Names of the form log_yyyyMMdd.xml reduce to eight digits, so string order is
@@ -1352,9 +1352,9 @@ Partial Public Class EventsFile
                 Return False
             End Try
 
-            TheFileSelected = Replace(TheFileSelected, "log_", "", , , CompareMethod.Binary)
+            TheFileSelected = Replace(IO.Path.GetFileName(TheFileSelected), "log_", "", , , CompareMethod.Binary)
             TheYear = Left(TheFileSelected, 4)
-            TheMonth = Right(Left(TheFileSelected, 6), 2)
+            TheMonth = Val(Right(Left(TheFileSelected, 6), 2)).ToString
 
             Try
                 TheFileSelected = Replace(TheFileSelected, TimeLogger.File.Directory, "", , , CompareMethod.Binary)

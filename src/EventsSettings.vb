@@ -649,7 +649,7 @@ Public Class EventsSettings
         Dim TempFile As String = ""
         If My.Computer.FileSystem.DirectoryExists(Timelogger.File.PathUser & "\Backup") Then
             For Each file As String In My.Computer.FileSystem.GetFiles(Timelogger.File.PathUser & "\Backup")
-                file = Replace(file, Timelogger.File.PathUser & "\Backup\", "")
+                file = IO.Path.GetFileName(file)
                 file = Replace(file, ".xml", "")
 
                 If file.Length = 14 Then

@@ -748,9 +748,9 @@ Partial Class Timelogger
         Dim tmpDate As String = ""
         Dim Days, Months, Years As String
         For Each FoundFile As String In My.Computer.FileSystem.GetFiles(File.PathUser & "\Backup")
-            FoundFile = Replace(FoundFile, File.PathUser & "\Backup\" & Type, "")
+            FoundFile = Replace(IO.Path.GetFileName(FoundFile), Type, "")
             FoundFile = Replace(FoundFile, ".xml", "")
-            If FoundFile.Length = 6 Then
+            If FoundFile.Length = 8 Then
                 If tmpDate < FoundFile Then
                     tmpDate = FoundFile
                 End If

@@ -23,11 +23,14 @@ Module Helpers
         End Get
     End Property
 
-    ''' <summary>Shows the main form, as the program's start does, for a user with no files yet.</summary>
-    Friend Function StartProgram(Optional ByVal Settings As Dictionary(Of String, String) = Nothing) As Global.TimeLogger.Timelogger
+    ''' <summary>
+    ''' Shows the main form, as the program's start does, for a user with no files yet but the
+    ''' SettingsFile.xml that Settings changes and what Prepare writes.
+    ''' </summary>
+    Friend Function StartProgram(Optional ByVal Settings As Dictionary(Of String, String) = Nothing, Optional ByVal Prepare As Action = Nothing) As Global.TimeLogger.Timelogger
         If Directory.Exists(UserFolder) Then Directory.Delete(UserFolder, True)
+        Directory.CreateDirectory(UserFolder)
         If Settings IsNot Nothing Then
-            Directory.CreateDirectory(UserFolder)
             Dim Doc As New Xml.XmlDocument
             Doc.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SettingsFile.xml"))
             For Each Setting In Settings
@@ -35,6 +38,7 @@ Module Helpers
             Next
             Doc.Save(Path.Combine(UserFolder, "SettingsFile.xml"))
         End If
+        If Prepare IsNot Nothing Then Prepare()
         MainForm.Show()
         Pump()
         Return MainForm

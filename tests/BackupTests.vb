@@ -1,0 +1,103 @@
+''' <summary>Backups of the log and the settings, restoring them, and zipping old ones.</summary>
+Public Class BackupTests
+    Private ReadOnly Property BackupFolder As String
+        Get
+            Return Path.Combine(UserFolder, "Backup")
+        End Get
+    End Property
+
+    Private Function Backup(ByVal Prefix As String, ByVal DaysAgo As Integer) As String
+        Return Path.Combine(BackupFolder, Prefix & Now.AddDays(-DaysAgo).ToString("yyyyMMdd") & ".xml")
+    End Function
+
+    ''' <summary>Writes backups dated DaysAgo: a log_ backup with no entries, a setting_ one of the defaults.</summary>
+    Private Sub WriteBackups(ByVal Prefix As String, ParamArray DaysAgo As Integer())
+        Directory.CreateDirectory(BackupFolder)
+        For Each Days As Integer In DaysAgo
+            If Prefix = "log_" Then
+                System.IO.File.WriteAllText(Backup(Prefix, Days), "<TimeLoggerLog />")
+            Else
+                System.IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SettingsFile.xml"), Backup(Prefix, Days))
+            End If
+        Next
+    End Sub
+
+    Public Sub BackupLogfileCopiesLogAndSavesSettings()
+        StartProgram()
+        MainForm.Setting.Interval = 45
+        Dim Boxes As List(Of String) = MessageBoxes(Sub() MainForm.CreateBackupToolStripMenuItem.PerformClick())
+        Check(Boxes.SequenceEqual({"Backup created: Backup of current logfile created!"}), String.Join("; ", Boxes))
+        Check(System.IO.File.ReadAllText(Backup("log_", 0)) = System.IO.File.ReadAllText(Path.Combine(UserFolder, "Log.xml")), "the backup is not the log")
+        Check(SavedSetting("Interval") = "45", "settings not saved")
+        Check(New Global.TimeLogger.EventsFile().GetLatestBackup() = Now.ToString("yyyyMMdd"), "the Load dialog does not offer today's backup")
+    End Sub
+
+    Public Sub LoadOldLogfileReplacesLogOrRefusesOtherFiles()
+        StartProgram()
+        Dim Events As New Global.TimeLogger.EventsFile
+        Dim Saved As String = Path.Combine(Path.GetTempPath(), "log_" & Now.ToString("yyyyMMdd") & ".xml")
+        Dim Doc As Xml.XmlDocument = LogXml()
+        Doc.SelectSingleNode("//Day[@date=""" & Now.ToString("yyyy-MM-dd") & """]").InnerXml = "<Log time=""09:00"">Restored entry</Log>"
+        Doc.Save(Saved)
+        Check(Events.BackupLog(Saved), "a log backup was refused")
+        Check(Entries(Now).SequenceEqual({"Restored entry"}), "the log was not replaced")
+        Check(System.IO.File.ReadAllText(Path.Combine(LogFolder, "Current.html")).Contains("Restored entry"), "this month's report was not rebuilt")
+
+        Dim Refused As Boolean = True
+        Dim Boxes As List(Of String) = MessageBoxes(Sub() Refused = Not Events.BackupLog(Path.Combine(UserFolder, "SettingsFile.xml")))
+        Check(Refused AndAlso Boxes.Any(Function(b) b.Contains("Not a valid logfile")), "a settings file was taken as a log: " & String.Join("; ", Boxes))
+        Check(Entries(Now).SequenceEqual({"Restored entry"}), "the log changed")
+    End Sub
+
+    Public Sub BackupAndLoadSettings()
+        StartProgram()
+        Dim Boxes As List(Of String) = MessageBoxes(Sub() MainForm.ToolStripMenuItem3.PerformClick())
+        Check(Boxes.Count = 1 AndAlso Boxes(0).Contains("Setting backed up in"), String.Join("; ", Boxes))
+        Dim Saved As New Xml.XmlDocument
+        Saved.Load(Backup("setting_", 0))
+        Saved.SelectSingleNode("/TimeloggerSettings/Interval/value").InnerText = "99"
+        Saved.Save(Backup("setting_", 0))
+
+        Dim Events As New Global.TimeLogger.EventsSettings
+        Check(Events.LoadSettings(Backup("setting_", 0)), "the settings backup was refused")
+        Events.GetSettings("User")
+        Check(SavedSetting("Interval") = "99" AndAlso MainForm.Setting.Interval = 99, "the backup's values were not taken")
+
+        Dim Loaded As Boolean = True
+        Boxes = MessageBoxes(Sub() Loaded = Events.LoadSettings(Path.Combine(UserFolder, "Log.xml")))
+        Check(Not Loaded AndAlso Boxes.Any(Function(b) b.Contains("Not a valid settingsfile")), "a log was taken as settings: " & String.Join("; ", Boxes))
+    End Sub
+
+    Public Sub StartBacksUpWhenNewestBackupIsOlderThanItsDays()
+        Dim Days As New Dictionary(Of String, String) From {{"BackupDays", "7"}, {"BackupDaysSetting", "7"}}
+        StartProgram(Days, Sub()
+                               WriteBackups("log_", 10)
+                               WriteBackups("setting_", 10)
+                           End Sub)
+        Check(System.IO.File.Exists(Backup("log_", 0)) AndAlso System.IO.File.Exists(Backup("setting_", 0)), "no backups after 10 days")
+        CloseProgram()
+        StartProgram(Days, Sub() WriteBackups("log_", 1))
+        Check(Not System.IO.File.Exists(Backup("log_", 0)), "a log backup after 1 day")
+        CloseProgram()
+        StartProgram(New Dictionary(Of String, String) From {{"BackupOnStart", "True"}}, Sub() WriteBackups("log_", 1))
+        Check(System.IO.File.Exists(Backup("log_", 0)), "no log backup with BackupOnStart")
+    End Sub
+
+    Private Function Zipped(ByVal Name As String) As String()
+        Using Zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(Path.Combine(BackupFolder, Name))
+            Return Zip.EntryFileNames.OrderBy(Function(n) n).ToArray()
+        End Using
+    End Function
+
+    Public Sub StartZipsBackupsOlderThanZipDaysButTheNewest()
+        StartProgram(New Dictionary(Of String, String) From {{"ZipDays", "5"}, {"BackupDays", "30"}, {"BackupDaysSetting", "30"}}, Sub()
+                                                                                 WriteBackups("log_", 10, 8, 1)
+                                                                                 WriteBackups("setting_", 12, 9)
+                                                                             End Sub)
+        Dim Logs As String() = {Path.GetFileName(Backup("log_", 10)), Path.GetFileName(Backup("log_", 8))}
+        Check(Zipped("Logfiles.zip").SequenceEqual(Logs.OrderBy(Function(n) n)), "Logfiles.zip: " & String.Join(", ", Zipped("Logfiles.zip")))
+        Check(Not Logs.Any(Function(n) System.IO.File.Exists(Path.Combine(BackupFolder, n))) AndAlso System.IO.File.Exists(Backup("log_", 1)), "the zipped logs were not moved")
+        Check(Zipped("Settings.zip").SequenceEqual({Path.GetFileName(Backup("setting_", 12))}), "Settings.zip: " & String.Join(", ", Zipped("Settings.zip")))
+        Check(System.IO.File.Exists(Backup("setting_", 9)), "the newest settings backup was zipped")
+    End Sub
+End Class
