@@ -10,7 +10,7 @@ Partial Public Class EditLanguage
     ''' Order matters here: ReloadLanguages binds cmbDefualtLanguage and sets it to "English" before
     ''' SetDefaultTexts reads its Text.
     ''' </summary>
-    Private Sub EditLanguage_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub EditLanguage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Passing False ignores the user's own regional overrides, so this thread formats and
         ' parses with the plain sv-SE rules.
         Thread.CurrentThread.CurrentCulture = New CultureInfo("sv-SE", False)
@@ -377,6 +377,69 @@ Partial Public Class EditLanguage
         End If
 
         db = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Writes each filled text box back for the language in cmbNewLanguage, under the word that
+    ''' SetTextBoxes reads into it; Words lists them for TextBox1 to TextBox112. A language typed in
+    ''' that is new is added by InsertWord on the way.
+    ''' </summary>
+    Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        Dim Words As String() = { _
+            "TextDays", "Week", "Monday", "Tuesday", "Wednesday", "Thursday", "Friday", "Saturday", _
+            "Sunday", "MondayShort", "TuesdayShort", "WednesdayShort", "ThursdayShort", "FridayShort", _
+            "SaturdayShort", "SundayShort", "GoToPreviousMonth", "GoToCurrentMonth", "Month", "Jan", _
+            "Feb", "Mar", "Apr", "May", "Jun", "Jul", "Aug", "Sep", "Oct", "Nov", "Dec", "AppStart", _
+            "AppExit", "Popup", "Balloon", "Minute", "Minutes", "BallonTextStart", "BallonTextEnd", _
+            "MenuTextOpen", "MenuTextGenerateNewHTML", "MenuTextCurrentMonth", "MenuTextAllMonths", _
+            "MenuTextGenerateNewTXT", "MenuTextFile", "MenuTextSettings", "MenuTextExit", _
+            "SessionLastSaved", "ApplicationNotificationDays", "ApplicationNotificationTimes", _
+            "NotificationType", "OutputType", "SaveDirectoryExtra", "Logging", "MenuTextCreateBackup", _
+            "NotificationInterval", "StartMinimized", "StartWithWindows", "LogApplicationStart", _
+            "LogApplicationExit", "SaveDirectory", "MinutesShort", "Yes", "No", "TextNotification", _
+            "TextApplication", "TextLayout", "TextSaving", "TextLanguage", "AddEditLanguages", _
+            "TextBackupDays", "TextDatabase", "MenuTextLogfiles", "MenuTextAbout", _
+            "TextAboutTimeLogger", "TextLicense", "TextURLPart1", "TextURLPart2", "TextOK", "TextHTML", _
+            "MenuTextBackupLogfile", "TextTXT", "TextXLS", "MenuTextCurrent", "TextBrowse", _
+            "TextPauseStart", "TextPauseEnd", "TextTimes", "TextDay", "TextInterval", "TextType", _
+            "TextStarting", "TextBackup", "TextCreateBackupEvery", "TextBackupInfo", _
+            "TextBackupAtStart", "TextWindowColor", "TextSave", "TextCancel", "TextLastSavedText", _
+            "MenuTextOpenCurrentHTML", "MenuTextOpenCurrentTXT", "GroupBoxTimeFormat", "TimeFormat", _
+            "MenuTextBackupSetting", "MenuTextLoadSetting", "GroupBoxZip", "ZipText", "ZipTooltip", _
+            "TextAppearance", "TextBackupLogfile", "TextBackupSetting"}
+        For Index As Integer = 1 To Words.Length
+            Dim Box As Control = pnlLanguageWords.Controls("TextBox" & Index)
+            If Box.Text <> "" Then InsertOrUpdateWord(Box.Text, Words(Index - 1))
+        Next
+        Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Merges a language file chosen by the user into the user's Text.xml and reloads the lists.
+    ''' </summary>
+    Private Sub btnImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImport.Click
+        Dim db As New EventsText
+        OpenFileDialog1.FileName = ""
+        OpenFileDialog1.Filter = "Language files (*.xml)|*.xml"
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If db.Import(OpenFileDialog1.FileName) Then
+                MessageBox.Show("The language file has been imported!", "Languages imported", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Else
+                MessageBox.Show("The language file could not be imported", "Languages not imported", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            ReloadLanguages()
+        End If
+        db = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Writes the user's Text.xml to a file chosen by the user, in the form that Import reads.
+    ''' </summary>
+    Private Sub btnExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExport.Click
+        SaveFileDialog1.Filter = "Language files (*.xml)|*.xml"
+        If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            My.Computer.FileSystem.CopyFile(Timelogger.File.PathUser & "\Text.xml", SaveFileDialog1.FileName, True)
+        End If
     End Sub
 
 #End Region

@@ -80,8 +80,7 @@ Public Class EventsText
 
             ' ------------------------------------------------------------------
             ' Load the XML XmlDocument
-            Dim myDoc As New System.Xml.XmlDocument
-            myDoc.Load(Timelogger.File.PathApplication & "\Text.xml")
+            Timelogger.Texts.Doc.Load(Timelogger.Texts.xmlDoc)
 
             Dim FileName As String = Timelogger.File.PathApplication & "\Text.xml"
             Dim XmlDoc As System.Xml.XPath.XPathDocument = New System.Xml.XPath.XPathDocument(FileName)
@@ -325,11 +324,9 @@ Public Class EventsText
                 Dim OldNode As Xml.XmlElement
                 Dim dob = New Xml.XmlDocument
                 Try
-                    ' Written as "text.xml" while other paths use "Text.xml". Windows file names
-                    ' are case-insensitive, so this is the same user file. The file is reloaded
-                    ' and saved once per missing word, so each addition builds on the previous
-                    ' one.
-                    dob.Load(Timelogger.File.PathUser & "\text.xml")
+                    ' The file is reloaded and saved once per missing word, so each addition
+                    ' builds on the previous one.
+                    dob.Load(Timelogger.File.PathUser & "\Text.xml")
                     OldNode = dob.SelectSingleNode("//Text/Texts")
 
                     ' Tilføj et nyt standard sprog element
@@ -346,7 +343,7 @@ Public Class EventsText
                     nodeChildStandardWord.AppendChild(nodeChildLangWord)
                     OldNode.AppendChild(nodeChildStandardWord)
 
-                    dob.Save(Timelogger.File.PathUser & "\text.xml")
+                    dob.Save(Timelogger.File.PathUser & "\Text.xml")
 
                 Catch ex As Exception
 
@@ -864,13 +861,13 @@ Public Class EventsText
         End If
     End Sub
     ''' <summary>
-    ''' Merges a language file into the user's text.xml. It adds languages the user file lacks, adds
+    ''' Merges a language file into the user's Text.xml. It adds languages the user file lacks, adds
     ''' new words that carry an English text, and updates or adds each language text of words the
     ''' user file already has. Returns True only when the whole merge ran without an exception.
     ''' </summary>
     Public Function Import(ByVal ImportFileAndPath As String) As Boolean
         ' Import Language file
-        Dim UserFileAndPath As String = Timelogger.File.PathUser & "\text.xml"
+        Dim UserFileAndPath As String = Timelogger.File.PathUser & "\Text.xml"
         Dim dobxmlLang = New System.Xml.XmlDocument
         Dim dobxmlText = New System.Xml.XmlDocument
         dobxmlText.XmlResolver = Nothing

@@ -771,7 +771,7 @@ Partial Class SettingsForm
         Me.LinkLabel3.TabIndex = 12
         Me.LinkLabel3.TabStop = True
         Me.LinkLabel3.Text = "LinkLabel3"
-        Me.LinkLabel3.Visible = False
+        Me.LinkLabel3.Visible = True
         '
         'grbxLanguage
         '

@@ -20,7 +20,9 @@ Public Class SettingsForm
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        ' Edits are dropped and Timelogger.Setting is left untouched.
+        ' Edits are dropped and Timelogger.Setting is left untouched. Close ends the modal loop
+        ' first, so that Mono enables the main window again.
+        Close()
         Dispose()
     End Sub
 #End Region
@@ -455,10 +457,11 @@ Public Class SettingsForm
                 Text.ReadXML(cmbLanguage.Text)
                 Timelogger.SetAllTexts()
                 ' Label text that starts with a digit is taken as "date time", e.g. "2008-11-14
-                ' 08:30" splits into "2008-11-14" and "08:30". Only the first two parts are kept.
+                ' 08:30" splits into "2008-11-14" and "08:30". Only the first two parts are kept. A
+                ' date that the sv-SE culture cannot read, such as "14/11/2008", is left as it is.
                 ' Empty label text makes Substring throw, and by then the Setting fields above are
                 ' already assigned.
-                If IsNumeric(Timelogger.lblLastSavedText.Text.Substring(0, 1)) Then
+                If IsNumeric(Timelogger.lblLastSavedText.Text.Substring(0, 1)) AndAlso IsDate(Timelogger.lblLastSavedText.Text.Split(" ")(0)) Then
                     Dim parts As Array = Timelogger.lblLastSavedText.Text.Split(" ")
                     Timelogger.lblLastSavedText.Text = _
                         Format(CDate(parts(0)), Timelogger.Setting.FormattedDate()).ToString & _
@@ -483,6 +486,7 @@ Public Class SettingsForm
                 Text = Nothing
                 ' The dialog closes only on a successful save. If validation fails, it stays open
                 ' with the failing boxes shown in red.
+                Me.Close()
                 Me.Dispose()
             End If
         Catch ex As Exception

@@ -59,16 +59,31 @@ Module Helpers
         Loop While Now < Until
     End Sub
 
-    ''' <summary>Runs Action, closing each message box it shows; returns their captions and texts.</summary>
-    Friend Function MessageBoxes(ByVal Action As Action) As List(Of String)
+    ''' <summary>
+    ''' Runs Action, closing each message box it shows, and runs Answer once, when Opened says that a
+    ''' dialog Action waits on is open. Returns the message boxes' captions and texts.
+    ''' </summary>
+    Friend Function MessageBoxes(ByVal Action As Action, Optional ByVal Opened As Func(Of Boolean) = Nothing, Optional ByVal Answer As Action = Nothing) As List(Of String)
         Dim Shown As New List(Of String)
         Dim Closer As New Timer With {.Interval = 100}
+        Dim Deadline As DateTime = Now.AddSeconds(60)
         AddHandler Closer.Tick, Sub()
+                                    If Now > Deadline Then
+                                        ' A dialog that stays open would hang the run: close every form but the main one.
+                                        For Each Open As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot MainForm).ToList()
+                                            Open.Close()
+                                        Next
+                                    End If
                                     For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
                                         Dim Text As FieldInfo = Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                         Shown.Add(Box.Text & ": " & CStr(Text.GetValue(Box)))
                                         Box.Close()
                                     Next
+                                    If Answer IsNot Nothing AndAlso Opened() Then
+                                        Dim Once As Action = Answer
+                                        Answer = Nothing
+                                        Once()
+                                    End If
                                 End Sub
         Closer.Start()
         Try
@@ -78,6 +93,23 @@ Module Helpers
             Closer.Dispose()
         End Try
         Return Shown
+    End Function
+
+    Private Function Field(ByVal Dialog As FileDialog, ByVal Name As String) As Object
+        Return GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)
+    End Function
+
+    ''' <summary>Whether Mono's window for Dialog is open.</summary>
+    Friend Function IsOpen(ByVal Dialog As FileDialog) As Func(Of Boolean)
+        Return Function() DirectCast(Field(Dialog, "form"), Form).Visible
+    End Function
+
+    ''' <summary>Types FileName into Dialog's window and presses its Open or Save button.</summary>
+    Friend Function Choose(ByVal Dialog As FileDialog, ByVal FileName As String) As Action
+        Return Sub()
+                   DirectCast(Field(Dialog, "fileNameComboBox"), ComboBox).Text = FileName
+                   DirectCast(Field(Dialog, "openSaveButton"), Button).PerformClick()
+               End Sub
     End Function
 
     ''' <summary>Raises an event of a control or component as Windows Forms does, through its On... method.</summary>
