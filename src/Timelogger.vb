@@ -1403,9 +1403,8 @@ Partial Class Timelogger
     End Function
 
     Private Function GetControlLetter() As String
+        ' B is not handed out: its divider 10 writes a 1 as "10", which UnwrapNumber reads back as 0.
         Select Case GetMillisecond()
-            Case 1
-                Return "B"
             Case 2
                 Return "F"
             Case 3

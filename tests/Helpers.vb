@@ -39,9 +39,10 @@ Module Helpers
             Doc.Save(Path.Combine(UserFolder, "SettingsFile.xml"))
         End If
         If Prepare IsNot Nothing Then Prepare()
-        MainForm.Show()
+        Dim Started As Global.TimeLogger.Timelogger = MainForm
+        Started.Show()
         Pump()
-        Return MainForm
+        Return Started
     End Function
 
     Friend Sub CloseProgram()
@@ -80,9 +81,16 @@ Module Helpers
                                         Box.Close()
                                     Next
                                     If Answer IsNot Nothing AndAlso Opened() Then
+                                        ' Answered from a timer of its own: Mono fires no timer again while its
+                                        ' Tick runs, and this one has to close the boxes that Answer shows.
                                         Dim Once As Action = Answer
+                                        Dim Answering As New Timer With {.Interval = 1}
+                                        AddHandler Answering.Tick, Sub()
+                                                                       Answering.Dispose()
+                                                                       Once()
+                                                                   End Sub
                                         Answer = Nothing
-                                        Once()
+                                        Answering.Start()
                                     End If
                                 End Sub
         Closer.Start()

@@ -5,6 +5,7 @@ Public Class StartTests
         Dim Home As String = Path.Combine(Path.GetTempPath(), "timelogger-start-" & Guid.NewGuid().ToString("N"))
         Dim Info As New ProcessStartInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "start")) With {.UseShellExecute = False}
         Info.EnvironmentVariables("HOME") = Home
+        Info.EnvironmentVariables("LICENCE_PORT") = "18081"
         Dim Registry As String = Path.Combine(Home, ".mono", "registry", "CurrentUser", "software")
         Dim Reports As String() = {}
         Dim TrialKey As Boolean = False
@@ -15,7 +16,8 @@ Public Class StartTests
                 If Directory.Exists(Home) Then Reports = Directory.GetFiles(Home, "Current.txt", SearchOption.AllDirectories)
                 TrialKey = Directory.Exists(Registry) AndAlso Directory.GetFiles(Registry, "values.xml", SearchOption.AllDirectories).Any(Function(f) System.IO.File.ReadAllText(f).Contains("name=""Install"""))
             Loop
-            If Not Started.HasExited Then Started.Kill()
+            Process.Start("kill", Started.Id.ToString()).WaitForExit()
+            Started.WaitForExit(10000)
         End Using
         Check(Reports.Length = 1, "no Current.txt was written")
         Check(TrialKey, "no trial key was written")
