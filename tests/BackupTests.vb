@@ -32,22 +32,33 @@ Public Class BackupTests
         Check(New Global.TimeLogger.EventsFile().GetLatestBackup() = Now.ToString("yyyyMMdd"), "the Load dialog does not offer today's backup")
     End Sub
 
+    ''' <summary>Logfiles → Load old logfile, choosing FileName in its dialog.</summary>
+    Private Function LoadOldLogfile(ByVal FileName As String) As List(Of String)
+        Return MessageBoxes(Sub() MainForm.BackupLogfileToolStripMenuItem.PerformClick(), IsOpen(MainForm.OpenFileDialog1), Choose(MainForm.OpenFileDialog1, FileName))
+    End Function
+
     Public Sub LoadOldLogfileReplacesLogOrRefusesOtherFiles()
         StartProgram()
-        Dim Events As New Global.TimeLogger.EventsFile
         Dim Saved As String = Path.Combine(Path.GetTempPath(), "log_" & Now.ToString("yyyyMMdd") & ".xml")
         Dim Doc As Xml.XmlDocument = LogXml()
         Doc.SelectSingleNode("//Day[@date=""" & Now.ToString("yyyy-MM-dd") & """]").InnerXml = "<Log time=""09:00"">Restored entry</Log>"
         Doc.Save(Saved)
-        Check(Events.BackupLog(Saved), "a log backup was refused")
+        Dim Boxes As List(Of String) = LoadOldLogfile(Saved)
+        Check(Boxes.Count = 1 AndAlso Boxes(0).StartsWith("Backed up logfile loaded"), "a log backup was refused: " & String.Join("; ", Boxes))
         Check(Entries(Now).SequenceEqual({"Restored entry"}), "the log was not replaced")
         Check(System.IO.File.ReadAllText(Path.Combine(LogFolder, "Current.html")).Contains("Restored entry"), "this month's report was not rebuilt")
 
-        Dim Refused As Boolean = True
-        Dim Boxes As List(Of String) = MessageBoxes(Sub() Refused = Not Events.BackupLog(Path.Combine(UserFolder, "SettingsFile.xml")))
-        Check(Refused AndAlso Boxes.Any(Function(b) b.Contains("Not a valid logfile")), "a settings file was taken as a log: " & String.Join("; ", Boxes))
+        Dim NoLog As String = Path.Combine(Path.GetTempPath(), "log_settings.xml")
+        System.IO.File.Copy(Path.Combine(UserFolder, "SettingsFile.xml"), NoLog, True)
+        Boxes = LoadOldLogfile(NoLog)
+        Check(Boxes.Any(Function(b) b.Contains("Not a valid logfile")) AndAlso Boxes.Last().StartsWith("Backup not created"), "a settings file was taken as a log: " & String.Join("; ", Boxes))
         Check(Entries(Now).SequenceEqual({"Restored entry"}), "the log changed")
     End Sub
+
+    ''' <summary>File → Load old settings, choosing FileName in its dialog.</summary>
+    Private Function LoadOldSettings(ByVal FileName As String) As List(Of String)
+        Return MessageBoxes(Sub() MainForm.ToolStripMenuItem4.PerformClick(), IsOpen(MainForm.OpenFileDialog1), Choose(MainForm.OpenFileDialog1, FileName))
+    End Function
 
     Public Sub BackupAndLoadSettings()
         StartProgram()
@@ -58,14 +69,14 @@ Public Class BackupTests
         Saved.SelectSingleNode("/TimeloggerSettings/Interval/value").InnerText = "99"
         Saved.Save(Backup("setting_", 0))
 
-        Dim Events As New Global.TimeLogger.EventsSettings
-        Check(Events.LoadSettings(Backup("setting_", 0)), "the settings backup was refused")
-        Events.GetSettings("User")
+        Boxes = LoadOldSettings(Backup("setting_", 0))
+        Check(Boxes.Count = 1 AndAlso Boxes(0).StartsWith("Backed up settingsfile loaded"), "the settings backup was refused: " & String.Join("; ", Boxes))
         Check(SavedSetting("Interval") = "99" AndAlso MainForm.Setting.Interval = 99, "the backup's values were not taken")
 
-        Dim Loaded As Boolean = True
-        Boxes = MessageBoxes(Sub() Loaded = Events.LoadSettings(Path.Combine(UserFolder, "Log.xml")))
-        Check(Not Loaded AndAlso Boxes.Any(Function(b) b.Contains("Not a valid settingsfile")), "a log was taken as settings: " & String.Join("; ", Boxes))
+        Dim NoSettings As String = Path.Combine(BackupFolder, "setting_log.xml")
+        System.IO.File.Copy(Path.Combine(UserFolder, "Log.xml"), NoSettings)
+        Boxes = LoadOldSettings(NoSettings)
+        Check(Boxes.Any(Function(b) b.Contains("Not a valid settingsfile")), "a log was taken as settings: " & String.Join("; ", Boxes))
     End Sub
 
     Public Sub StartBacksUpWhenNewestBackupIsOlderThanItsDays()

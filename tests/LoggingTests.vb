@@ -57,7 +57,7 @@ Public Class LoggingTests
         Pump(500)
     End Sub
 
-    Public Sub ReminderShowsWindowOrBalloonWithinRunningTimesOnly()
+    Public Sub ReminderShowsWindowOrBalloonWithinRunningTimesOutsidePause()
         Tick(New Dictionary(Of String, String) From {{"NotifyType", "Popup"}})
         Check(MainForm.Visible AndAlso Not MainForm.Timer.Enabled, "Popup: the window was not shown")
         CloseProgram()
@@ -66,6 +66,9 @@ Public Class LoggingTests
         CloseProgram()
         Tick(New Dictionary(Of String, String) From {{"Run" & Now.DayOfWeek.ToString(), "False"}})
         Check(Not MainForm.Visible AndAlso MainForm.Timer.Enabled AndAlso MainForm.Timer.Interval = 60000, "outside the running days it did not wait")
+        CloseProgram()
+        Tick(New Dictionary(Of String, String) From {{"ApplicationPauseStartTime", "00:00"}, {"ApplicationPauseEndTime", "23:59"}})
+        Check(Not MainForm.Visible AndAlso MainForm.Timer.Enabled AndAlso MainForm.Timer.Interval = 60000, "within the pause it did not wait")
     End Sub
 
     ''' <summary>Adds a month before this one, with one entry, to Log.xml.</summary>
