@@ -32,9 +32,9 @@ Public Class BackupTests
         Check(New Global.TimeLogger.EventsFile().GetLatestBackup() = Now.ToString("yyyyMMdd"), "the Load dialog does not offer today's backup")
     End Sub
 
-    ''' <summary>Logfiles → Load old logfile, choosing FileName in its dialog.</summary>
-    Private Function LoadOldLogfile(ByVal FileName As String) As List(Of String)
-        Return MessageBoxes(Sub() MainForm.BackupLogfileToolStripMenuItem.PerformClick(), IsOpen(MainForm.OpenFileDialog1), Choose(MainForm.OpenFileDialog1, FileName))
+    ''' <summary>Clicks Menu, a Load menu, and chooses FileName in the file dialog that it opens.</summary>
+    Private Function LoadThrough(ByVal Menu As ToolStripMenuItem, ByVal FileName As String) As List(Of String)
+        Return MessageBoxes(Sub() Menu.PerformClick(), IsOpen(MainForm.OpenFileDialog1), Choose(MainForm.OpenFileDialog1, FileName))
     End Function
 
     Public Sub LoadOldLogfileReplacesLogOrRefusesOtherFiles()
@@ -43,22 +43,17 @@ Public Class BackupTests
         Dim Doc As Xml.XmlDocument = LogXml()
         Doc.SelectSingleNode("//Day[@date=""" & Now.ToString("yyyy-MM-dd") & """]").InnerXml = "<Log time=""09:00"">Restored entry</Log>"
         Doc.Save(Saved)
-        Dim Boxes As List(Of String) = LoadOldLogfile(Saved)
+        Dim Boxes As List(Of String) = LoadThrough(MainForm.BackupLogfileToolStripMenuItem, Saved)
         Check(Boxes.Count = 1 AndAlso Boxes(0).StartsWith("Backed up logfile loaded"), "a log backup was refused: " & String.Join("; ", Boxes))
         Check(Entries(Now).SequenceEqual({"Restored entry"}), "the log was not replaced")
         Check(System.IO.File.ReadAllText(Path.Combine(LogFolder, "Current.html")).Contains("Restored entry"), "this month's report was not rebuilt")
 
         Dim NoLog As String = Path.Combine(Path.GetTempPath(), "log_settings.xml")
         System.IO.File.Copy(Path.Combine(UserFolder, "SettingsFile.xml"), NoLog, True)
-        Boxes = LoadOldLogfile(NoLog)
+        Boxes = LoadThrough(MainForm.BackupLogfileToolStripMenuItem, NoLog)
         Check(Boxes.Any(Function(b) b.Contains("Not a valid logfile")) AndAlso Boxes.Last().StartsWith("Backup not created"), "a settings file was taken as a log: " & String.Join("; ", Boxes))
         Check(Entries(Now).SequenceEqual({"Restored entry"}), "the log changed")
     End Sub
-
-    ''' <summary>File → Load old settings, choosing FileName in its dialog.</summary>
-    Private Function LoadOldSettings(ByVal FileName As String) As List(Of String)
-        Return MessageBoxes(Sub() MainForm.ToolStripMenuItem4.PerformClick(), IsOpen(MainForm.OpenFileDialog1), Choose(MainForm.OpenFileDialog1, FileName))
-    End Function
 
     Public Sub BackupAndLoadSettings()
         StartProgram()
@@ -69,13 +64,13 @@ Public Class BackupTests
         Saved.SelectSingleNode("/TimeloggerSettings/Interval/value").InnerText = "99"
         Saved.Save(Backup("setting_", 0))
 
-        Boxes = LoadOldSettings(Backup("setting_", 0))
+        Boxes = LoadThrough(MainForm.ToolStripMenuItem4, Backup("setting_", 0))
         Check(Boxes.Count = 1 AndAlso Boxes(0).StartsWith("Backed up settingsfile loaded"), "the settings backup was refused: " & String.Join("; ", Boxes))
         Check(SavedSetting("Interval") = "99" AndAlso MainForm.Setting.Interval = 99, "the backup's values were not taken")
 
         Dim NoSettings As String = Path.Combine(BackupFolder, "setting_log.xml")
         System.IO.File.Copy(Path.Combine(UserFolder, "Log.xml"), NoSettings)
-        Boxes = LoadOldSettings(NoSettings)
+        Boxes = LoadThrough(MainForm.ToolStripMenuItem4, NoSettings)
         Check(Boxes.Any(Function(b) b.Contains("Not a valid settingsfile")), "a log was taken as settings: " & String.Join("; ", Boxes))
     End Sub
 
