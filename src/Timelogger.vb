@@ -139,6 +139,9 @@ Partial Class Timelogger
 
 
     Private Sub TimeLogger_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        ' Mono raises Shown after a Load that disposed the form, and a message box shown here would
+        ' take the message that ends the program.
+        If IsDisposed Then Exit Sub
         Dim EventsFile As New EventsFile
 
         Try
@@ -793,7 +796,8 @@ Partial Class Timelogger
 
     Public Sub HideApp()
         Me.Visible = False
-        ShowInTaskbar = False
+        ' Mono makes the window anew when ShowInTaskbar changes and leaves the new one on the screen.
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then ShowInTaskbar = False
         NotifyIcon1.Visible = True
     End Sub
 
@@ -804,7 +808,7 @@ Partial Class Timelogger
             btnMinimize.BackgroundImage = My.Resources.btnClose
             btnSave.BackgroundImage = My.Resources.btnSave
             NotifyIcon1.Visible = True
-            ShowInTaskbar = True
+            If Environment.OSVersion.Platform = PlatformID.Win32NT Then ShowInTaskbar = True
             Me.Text = "TimeLogger"
             WindowState = FormWindowState.Normal
             Me.Visible = True

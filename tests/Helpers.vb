@@ -126,6 +126,17 @@ Module Helpers
         Pump()
     End Sub
 
+    ''' <summary>Whether the X server shows Target's window (its map state), asked through Mono's X11 driver.</summary>
+    Friend Function OnScreen(ByVal Target As Control) As Boolean
+        Dim Forms As Assembly = GetType(Form).Assembly, Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Static Or BindingFlags.Instance
+        Dim Window As Object = Forms.GetType("System.Windows.Forms.Hwnd").GetMethod("ObjectFromHandle").Invoke(Nothing, {Target.Handle})
+        Dim X11 As Type = Forms.GetType("System.Windows.Forms.XplatUIX11")
+        Dim Args As Object() = {X11.GetField("DisplayHandle", Hidden).GetValue(Nothing), Window.GetType().GetField("whole_window", Hidden).GetValue(Window),
+                                Activator.CreateInstance(Forms.GetType("System.Windows.Forms.XWindowAttributes"))}
+        X11.GetMethod("XGetWindowAttributes", Hidden).Invoke(Nothing, Args)
+        Return CInt(Args(2).GetType().GetField("map_state", Hidden).GetValue(Args(2))) = 2
+    End Function
+
     Friend Function LogXml() As Xml.XmlDocument
         Dim Doc As New Xml.XmlDocument
         Doc.Load(Path.Combine(UserFolder, "Log.xml"))

@@ -29,6 +29,10 @@ Public Class LicenceTests
         Check(TrialKey().GetValue("Install").Equals(Install), "the trial key was written again")
     End Sub
 
+    ''' <summary>
+    ''' A stored trial value that is no key, then Cancel in the licence dialog: Load disposes the form
+    ''' and the program's message loop, run as the program's start runs it, ends.
+    ''' </summary>
     Public Sub ExpiredTrialOffersLicenceDialogAndCancelEnds()
         StartProgram()
         Dim Key As RegistryKey = TrialKey()
@@ -36,10 +40,18 @@ Public Class LicenceTests
         CloseProgram()
         Key.SetValue("Install", "no key")
         Try
-            Dim Started As Global.TimeLogger.Timelogger = Nothing
-            Dim Boxes As List(Of String) = MessageBoxes(Sub() Started = StartProgram(), Function() Activate.Visible, Sub() Activate.Cancel_Button.PerformClick())
+            Dim Started As Global.TimeLogger.Timelogger = MainForm
+            ' A loop that does not end would hold the whole run: it fails and stops it.
+            Dim Watchdog As New Timer With {.Interval = 20000}
+            AddHandler Watchdog.Tick, Sub()
+                                          Console.WriteLine("FAIL LicenceTests.ExpiredTrialOffersLicenceDialogAndCancelEnds: the program did not end")
+                                          Environment.Exit(1)
+                                      End Sub
+            Watchdog.Start()
+            Dim Boxes As List(Of String) = MessageBoxes(Sub() Application.Run(Started), Function() Activate.Visible, Sub() Activate.Cancel_Button.PerformClick())
+            Watchdog.Dispose()
             Check(Boxes.Any(Function(b) b.StartsWith("Trial expired")), "no expiry message: " & String.Join("; ", Boxes))
-            Check(Started.IsDisposed, "the program went on")
+            Check(Started.IsDisposed, "the form was not disposed")
         Finally
             Key.SetValue("Install", Install)
         End Try

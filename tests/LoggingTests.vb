@@ -12,7 +12,7 @@ Public Class LoggingTests
         MainForm.btnSave.PerformClick()
         Pump()
         Check(Entries(Now).SequenceEqual({"Application start", "Wrote the report tests"}), "today's entries: " & String.Join(", ", Entries(Now)))
-        Check(Not MainForm.Visible, "the window did not hide")
+        Check(Not MainForm.Visible AndAlso Not OnScreen(MainForm), "the window did not leave the screen")
         For Each Name As String In {Month & ".html", Month & ".txt", "Current.html", "Current.txt"}
             Check(Report(Name).Contains("Wrote the report tests"), Name & " lacks the entry")
         Next
@@ -31,20 +31,25 @@ Public Class LoggingTests
         Dim Started As Global.TimeLogger.Timelogger = StartProgram()
         MainForm.tbxLogText.Text = "Typed with the keyboard"
         Raise(MainForm, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Enter))
-        Check(Entries(Now).Contains("Typed with the keyboard") AndAlso Not MainForm.Visible, "Ctrl+Enter did not save")
+        Check(Entries(Now).Contains("Typed with the keyboard") AndAlso Not OnScreen(MainForm), "Ctrl+Enter did not save and hide")
         MainForm.ShowApp()
         Raise(MainForm, "OnKeyDown", New KeyEventArgs(Keys.Escape))
-        Check(Not MainForm.Visible AndAlso MainForm.Timer.Enabled, "Esc did not hide the window and start the timer")
+        Check(Not OnScreen(MainForm) AndAlso MainForm.Timer.Enabled, "Esc did not hide the window and start the timer")
         Raise(MainForm, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.W))
         Check(Started.IsDisposed AndAlso Entries(Now).Last() = "TimeLogger exit", "Ctrl+W did not exit")
     End Sub
 
+    ''' <summary>Each time, on the same window: one made anew would leave its old one on the screen.</summary>
     Public Sub MinimizeHidesAndTrayClickShows()
         StartProgram()
-        MainForm.btnMinimize.PerformClick()
-        Check(Not MainForm.Visible AndAlso MainForm.Timer.Enabled, "minimize did not hide the window and start the timer")
-        Raise(MainForm.NotifyIcon1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
-        Check(MainForm.Visible, "a left click on the tray icon did not show the window")
+        Dim Window As IntPtr = MainForm.Handle
+        For Each Time As Integer In {1, 2}
+            MainForm.btnMinimize.PerformClick()
+            Pump()
+            Check(Not OnScreen(MainForm) AndAlso MainForm.Timer.Enabled, "minimize did not hide the window and start the timer")
+            Raise(MainForm.NotifyIcon1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+            Check(OnScreen(MainForm) AndAlso MainForm.Handle = Window, "a left click on the tray icon did not show the window")
+        Next
     End Sub
 
     ''' <summary>Interval 0: the reminder is due at the timer's next tick.</summary>

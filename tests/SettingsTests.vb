@@ -64,16 +64,18 @@ Public Class SettingsTests
 
     Public Sub WrongTimeIsRefusedAndCancelChangesNothing()
         StartProgram()
-        Dim Red As Boolean, StillOpen As Boolean
+        Dim Red As Boolean, StillOpen As Boolean, CancelShown As Boolean
         InSettings(Sub()
                        Dialog.tbxInterval.Text = "12"
                        Dialog.tbxAppStart.Text = "25.00"
                        Dialog.btnSave.PerformClick()
                        Red = Dialog.tbxAppStart.BackColor = Drawing.Color.Red
                        StillOpen = Dialog.Visible
+                       CancelShown = Dialog.Width <= Dialog.MaximumSize.Width
                        Dialog.btnCancel.PerformClick()
                    End Sub)
         Check(Red AndAlso StillOpen, "a wrong time was not refused")
+        Check(CancelShown, "the dialog hides its Cancel button")
         Check(SavedSetting("Interval") = "30" AndAlso MainForm.Setting.Interval = 30, "cancelled settings were saved")
     End Sub
 

@@ -41,6 +41,8 @@ Public Class StartTests
         Dim Menus As String() = MainForm.MenuStrip1.Items.Cast(Of ToolStripItem)().Select(Function(i) i.Text).ToArray()
         Check(String.Join(",", Menus) = "File,Logfiles,Help", "menus: " & String.Join(",", Menus))
         Check(MainForm.grbxLastSaved.Text = "Session last saved", MainForm.grbxLastSaved.Text)
+        ' A font wider than the designer's scales the form past its largest size, where a window manager cuts it off.
+        Check(MainForm.Width <= MainForm.MaximumSize.Width AndAlso MainForm.Height <= MainForm.MaximumSize.Height, "the window cuts off its text box and label: " & MainForm.Size.ToString())
         Check(MainForm.TrialMode AndAlso MainForm.ActivateTimeloggerToolStripMenuItem.Available, "not in trial mode")
     End Sub
 End Class
