@@ -105,7 +105,12 @@ Public Class LicenceTests
     Public Sub HelpShowsAboutAndShortcutKeys()
         StartProgram()
         MainForm.AboutToolStripMenuItem.PerformClick()
-        Check(Global.TimeLogger.My.Forms.About.Visible, "About is not shown")
+        Dim Box As Global.TimeLogger.About = Global.TimeLogger.My.Forms.About
+        Dim Texts As String() = {Box.Text, Box.lblAboutTimeLogger.Text, Box.grbxLicense.Text, Box.lblURL.Text, Box.btnOK.Text}
+        Check(Box.Visible AndAlso Texts.SequenceEqual({"About TimeLogger", "About TimeLogger", "License", "Visit the http://www.vendor.example home page", "OK"}), "About: " & String.Join(", ", Texts))
+        Box.btnOK.PerformClick()
+        Pump()
+        Check(Not Box.Visible, "OK did not close About")
         MainForm.ShortcutKeysToolStripMenuItem.PerformClick()
         Dim Keys As Global.TimeLogger.ShortCutKeys = Global.TimeLogger.My.Forms.ShortCutKeys
         Check(Keys.Visible AndAlso Keys.lblCtrlEnter.Text = "- Ctrl+Enter saves the text", "shortcut keys: " & Keys.lblCtrlEnter.Text)

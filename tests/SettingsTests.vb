@@ -88,12 +88,20 @@ Public Class SettingsTests
                        Editor.cmbNewLanguage.Text = "Svenska"
                        Editor.TextBox45.Text = "Arkiv"
                        Editor.TextBox73.Text = "Loggfiler"
+                       Editor.TextBox75.Text = "Om TimeLogger"
+                       Editor.TextBox76.Text = "Licens"
+                       Editor.TextBox77.Text = "Besök"
+                       Editor.TextBox78.Text = "hemsidan"
                        Editor.btnSave.PerformClick()
                        Dialog.btnCancel.PerformClick()
                    End Sub)
         ChooseLanguage("Svenska")
         Dim Menus As String() = MainForm.MenuStrip1.Items.Cast(Of ToolStripItem)().Select(Function(i) i.Text).ToArray()
         Check(Menus.SequenceEqual({"Arkiv", "Loggfiler", "Help"}), "menus: " & String.Join(",", Menus))
+        MainForm.AboutToolStripMenuItem.PerformClick()
+        Dim Box As Global.TimeLogger.About = Global.TimeLogger.My.Forms.About
+        Dim Texts As String() = {Box.Text, Box.grbxLicense.Text, Box.lblURL.Text, Box.btnOK.Text}
+        Check(Texts.SequenceEqual({"Om TimeLogger", "Licens", "Besök http://www.vendor.example hemsidan", "OK"}), "About: " & String.Join(", ", Texts))
     End Sub
 
     Public Sub EditorExportsAndImportsLanguageFiles()
