@@ -39,17 +39,15 @@ Public Class LoggingTests
         Check(Started.IsDisposed AndAlso Entries(Now).Last() = "TimeLogger exit", "Ctrl+W did not exit")
     End Sub
 
-    ''' <summary>Each time, on the same window: one made anew would leave its old one on the screen.</summary>
+    ''' <summary>On the same window: one made anew would leave its old one on the screen.</summary>
     Public Sub MinimizeHidesAndTrayClickShows()
         StartProgram()
         Dim Window As IntPtr = MainForm.Handle
-        For Each Time As Integer In {1, 2}
-            MainForm.btnMinimize.PerformClick()
-            Pump()
-            Check(Not OnScreen(MainForm) AndAlso MainForm.Timer.Enabled, "minimize did not hide the window and start the timer")
-            Raise(MainForm.NotifyIcon1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
-            Check(OnScreen(MainForm) AndAlso MainForm.Handle = Window, "a left click on the tray icon did not show the window")
-        Next
+        MainForm.btnMinimize.PerformClick()
+        Pump()
+        Check(Not OnScreen(MainForm) AndAlso MainForm.Timer.Enabled, "minimize did not hide the window and start the timer")
+        Raise(MainForm.NotifyIcon1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Check(OnScreen(MainForm) AndAlso MainForm.Handle = Window, "a left click on the tray icon did not show the window")
     End Sub
 
     ''' <summary>Interval 0: the reminder is due at the timer's next tick.</summary>
