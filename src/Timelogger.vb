@@ -148,6 +148,7 @@ Partial Class Timelogger
             LoadOrder &= "Timelogger.TimeLogger_Shown" & vbCrLf
 
             If (Setting.StartMinimized = True) Or (WithinRunningTimes() = False) Then
+                HideApp() ' Mono maps the window after a Load that hid it.
                 StartTimer()
             Else
                 tbxLogText.Focus()

@@ -45,4 +45,9 @@ Public Class StartTests
         Check(MainForm.Width <= MainForm.MaximumSize.Width AndAlso MainForm.Height <= MainForm.MaximumSize.Height, "the window cuts off its text box and label: " & MainForm.Size.ToString())
         Check(MainForm.TrialMode AndAlso MainForm.ActivateTimeloggerToolStripMenuItem.Available, "not in trial mode")
     End Sub
+
+    Public Sub StartMinimizedStartsInTheTray()
+        StartProgram(New Dictionary(Of String, String) From {{"StartMinimized", "True"}})
+        Check(Not OnScreen(MainForm) AndAlso MainForm.NotifyIcon1.Visible AndAlso MainForm.Timer.Enabled, "the window started on the screen")
+    End Sub
 End Class
