@@ -5,6 +5,8 @@ Partial Class Timelogger
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal Disposing As Boolean)
+        ' Here, not on Disposed: Mono marks the form disposed before it raises Disposed, and the default instance would be made anew.
+        If Disposing Then TimeLogger_Disposed(Me, EventArgs.Empty)
         If Disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If

@@ -107,7 +107,7 @@ Partial Class Timelogger
         EventsText = Nothing
     End Sub
 
-    Private Sub TimeLogger_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub TimeLogger_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim EventsFile As New EventsFile
         If Setting.LogApplicationExit AndAlso EventsFile.CheckXMLDoc Then
             EventsFile.AddText("TimeLogger exit")

@@ -24,6 +24,7 @@ Public Class LoggingTests
         MainForm.Setting.Interval = 45
         MainForm.ExitToolStripMenuItem.PerformClick()
         Check(Entries(Now).Last() = "TimeLogger exit", "no exit entry")
+        Check(Report("Current.txt").Contains("TimeLogger exit"), "the reports were not rebuilt at exit")
         Check(SavedSetting("Interval") = "45", "settings not saved")
     End Sub
 
