@@ -81,14 +81,14 @@ Public Class Compress
         For Each item As DictionaryEntry In AddToZip
             My.Computer.FileSystem.DeleteFile(item.Key.ToString)
         Next
-            ' Reset so the next call starts its search from the floor again.
-            GreatestDate = CDate("1970-12-31")
         Catch ex As Exception
             Dim MyError As New ErrorHandling
             MyError.Add("Compress.AddFileToZip: Error when adding files to zip: " & Type & vbCrLf & vbCrLf & ex.Message & vbCrLf & ex.StackTrace, ex, EventLogEntryType.Error)
             MyError = Nothing
         Finally
-
+            ' Reset, after a failed run too, so the next call starts its search from the floor
+            ' again.
+            GreatestDate = CDate("1970-12-31")
         End Try
     End Sub
 
@@ -99,7 +99,7 @@ Public Class Compress
         Dim FilePart As String = "setting_"
 
         ' Any older entry with this name is dropped before it is added again.
-        CheckIfZipContainsFile(Filename, "Settings")
+        If My.Computer.FileSystem.FileExists(File) Then CheckIfZipContainsFile(Filename, "Settings")
 
         Try
             Dim zip As ZipFile

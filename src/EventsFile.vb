@@ -797,8 +797,9 @@ Partial Public Class EventsFile
             If CInt(TheMonth) < 10 Then
                 TheMonth = "0" & TheMonth
             End If
-            ' TempFileName is shared with WriteHTML. It must be set here, with Start = True,
-            ' before any WriteHTML call for this month.
+            ' TempFileName names the month page for WriteHTML, the end written below and
+            ' GenerateHTML. It must be set here, with Start = True, before any WriteHTML call for
+            ' this month.
             TempFileName = TheYear & "-" & TheMonth & ".html"
 
             If CInt(TheMonth) < 10 Then
@@ -846,7 +847,7 @@ Partial Public Class EventsFile
                 TimeLogger.File.LastWrittenHTMLRow = 1
             Else
                 objStreamWriter = My.Computer.FileSystem.OpenTextFileWriter( _
-                TimeLogger.File.Directory() & TimeLogger.File.FileName() & ".html", True)
+                TimeLogger.File.Directory() & TempFileName, True)
 
                 objStreamWriter.WriteLine("</table>")
                 objStreamWriter.WriteLine("</body>")
@@ -915,7 +916,7 @@ Partial Public Class EventsFile
     Public Sub GenerateHTML(ByVal TheYear As String, ByVal TheMonth As String)
         Dim index As Integer
 
-        Dim Time, Day, strWeek, strWeekday As String
+        Dim Time, Day, strWeek, strWeekday, ShownDate As String
         Dim TempDate As String = ""
         Dim DayIterator, LogIterator As XPath.XPathNodeIterator
         Dim FirstDayInMonth As Boolean
@@ -971,15 +972,15 @@ Partial Public Class EventsFile
                     WriteHTML("<table width=""100%"" cellpadding=""0"" cellspacing=""0"">")
                     WriteHTML("<tr id=""trDate"">")
                     WriteHTML("<td colspan=""2"">")
-                    ' From here on TempDate holds the display text rather than the stored date.
-                    ' The separator is forced to match the configured format.
-                    TempDate = Format(CDate(TempDate), TimeLogger.Setting.FormattedDate()).ToString
+                    ' The date is shown in the configured format, with the separator forced to
+                    ' match it. TempDate keeps the stored date.
+                    ShownDate = Format(CDate(TempDate), TimeLogger.Setting.FormattedDate()).ToString
                     If InStr(TimeLogger.Setting.FormattedDate, "-") Then
-                        TempDate = TempDate.Replace("/", "-")
+                        ShownDate = ShownDate.Replace("/", "-")
                     Else
-                        TempDate = TempDate.Replace("-", "/")
+                        ShownDate = ShownDate.Replace("-", "/")
                     End If
-                    WriteHTML("<font id=""date"">" & TempDate & "</font>")
+                    WriteHTML("<font id=""date"">" & ShownDate & "</font>")
                     WriteHTML("</td>")
                     WriteHTML("</tr>")
 
@@ -1018,11 +1019,11 @@ Partial Public Class EventsFile
             WriteStartEndOfHTML(False, TheYear, TheMonth)
 
             'Set Attribute Normals
-            My.Computer.FileSystem.GetFileInfo(TimeLogger.File.Directory & TimeLogger.File.FileName & ".html").Attributes = IO.FileAttributes.Normal
+            My.Computer.FileSystem.GetFileInfo(TimeLogger.File.Directory & TempFileName).Attributes = IO.FileAttributes.Normal
             ' The strings are compared unpadded, so "3" matches the current month but "03" does
             ' not. Only the current month is copied to Current.html.
             If TheYear = Now.Year.ToString And TheMonth = Now.Month.ToString Then
-                My.Computer.FileSystem.CopyFile(TimeLogger.File.Directory & TimeLogger.File.FileName & ".html", TimeLogger.File.Directory & "Current.html", True)
+                My.Computer.FileSystem.CopyFile(TimeLogger.File.Directory & TempFileName, TimeLogger.File.Directory & "Current.html", True)
             End If
 
             TimeLogger.BuildMenu("html")
@@ -1066,6 +1067,8 @@ Partial Public Class EventsFile
 
             ReloadXML()
             TimeLogger.File.xmlNI = TimeLogger.File.xmlNav.Select("/TimeLoggerLog/Year[@value=""" & TheYear & """]/Month[@value=""" & TheMonth & """]/Week")
+            ' WriteStartTXT and WriteTXT write to File.FileName, so it names this month's file.
+            TimeLogger.File.FileName = TheYear & "-" & Format(CInt(TheMonth), "00") & "."
             ' Starts from an empty file because WriteTXT only appends.
             WriteStartTXT()
 

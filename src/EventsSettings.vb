@@ -163,7 +163,9 @@ Public Class EventsSettings
         Timelogger.lblLastSavedText.BackColor = Timelogger.Setting.BackgroundColor
         BackgroundImage = "SteelBase" & theBackgroundColor & ".png"
         BackgroundImagepath = IO.Path.Combine(Timelogger.File.PathApplication, "Resources", BackgroundImage)
+        Dim OldImage As System.Drawing.Image = Timelogger.BackgroundImage
         Timelogger.BackgroundImage = System.Drawing.Image.FromFile(BackgroundImagepath)
+        If OldImage IsNot Nothing Then OldImage.Dispose()
     End Sub
     ''' <summary>
     ''' Gets all the settings
@@ -273,6 +275,7 @@ Public Class EventsSettings
                     Timelogger.Setting.StartWithWindows = False
                 End If
             Next
+            rkApp.Close()
             DebugValue += 1
             theGetSettingsFromXML = GetSettingsFromXML("StartMinimized", Mode)
             If theGetSettingsFromXML <> "-" Then
@@ -461,6 +464,7 @@ Public Class EventsSettings
                 ElseIf Timelogger.DebugMode And Timelogger.Setting.StartWithWindows = False Then
                     theSettingsString &= "RegistryKey: No RegKey" & vbCrLf
                 End If
+                rkApp.Close()
             Catch ex As Exception
                 Dim ErrHandle = New ErrorHandling
                 ErrHandle.Add("Error setting registrykey", ex, EventLogEntryType.Error)
@@ -599,7 +603,7 @@ Public Class EventsSettings
                         isValueFound = True
                         If isValueFound Then
                             ' The file is saved after each setting. An exception stops the loop
-                            ' with earlier settings already written, and it is not reported.
+                            ' with earlier settings already written, and LoadSettings reports it.
                             xmlDocRoot = DirectCast(xmlDoc.SelectSingleNode("//TimeloggerSettings/" & myXPathNodeIterator.Current.Name.ToString & "/value"), Xml.XmlElement)
                             xmlDocRoot.InnerText = myXPathNodeIteratorBackup.Current.Value
                             xmlDoc.Save(Timelogger.File.PathUser & "\SettingsFile.xml")
@@ -610,6 +614,7 @@ Public Class EventsSettings
                     isValueFound = False
                 End While
             Catch ex As Exception
+                Throw
             End Try
         Else
             Throw New Exception("Not a valid settingsfile")
@@ -642,8 +647,8 @@ Public Class EventsSettings
 
     ''' <summary>
     ''' Among files in PathUser\Backup, takes the name that is greatest by string comparison once
-    ''' the folder and .xml are removed, counting only names exactly 14 characters long. Returns
-    ''' "--" when the folder is missing or no name qualifies.
+    ''' the folder, "setting_" and .xml are removed, counting only names exactly 8 characters long
+    ''' (yyyyMMdd). Returns "--" when the folder is missing or no name qualifies.
     ''' </summary>
     Function GetLatestBackup() As String
         Dim TempFile As String = ""
@@ -651,8 +656,9 @@ Public Class EventsSettings
             For Each file As String In My.Computer.FileSystem.GetFiles(Timelogger.File.PathUser & "\Backup")
                 file = IO.Path.GetFileName(file)
                 file = Replace(file, ".xml", "")
+                file = Replace(file, "setting_", "")
 
-                If file.Length = 14 Then
+                If file.Length = 8 Then
                     If TempFile < file Then TempFile = file
                 End If
             Next

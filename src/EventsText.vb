@@ -120,7 +120,7 @@ Public Class EventsText
         If Timelogger.Texts.xmlNI.MoveNext Then
             If Timelogger.Texts.xmlNI.Current.Value = "" Then
                 While Timelogger.Texts.xmlNI.MoveNext
-                    If CBool(Timelogger.Texts.xmlNI.Current.Value) Then
+                    If Timelogger.Texts.xmlNI.Current.Value <> "" Then
                         Return Timelogger.Texts.xmlNI.Current.Value
                     End If
                 End While
@@ -334,10 +334,7 @@ Public Class EventsText
 
                     ' Tilføj et nyt standard english word inner tekst til det standard sprog element
                     nodeChildLangWord = dob.CreateElement("English")
-                    ' Value is the joined text of every child of the default word element, so it
-                    ' equals the English text only when English is the element's only child with
-                    ' text. For example, children holding "Yes" and "Ja" give "YesJa".
-                    nodeChildLangWord.InnerText = xmlIterator.Current.Value.ToString
+                    nodeChildLangWord.InnerText = xmlIterator.Current.SelectSingleNode("English").Value
 
                     ' Indsæt de nye elementer
                     nodeChildStandardWord.AppendChild(nodeChildLangWord)
@@ -816,8 +813,8 @@ Public Class EventsText
     End Function
     ''' <summary>
     ''' Loads the text file for Mode and reads the language list. It then fills Texts in English for
-    ''' "Default" or in the setting's language otherwise. It sets Timelogger.StopProgram rather than
-    ''' closing anything itself.
+    ''' "Default" or in the setting's language otherwise, in English when that is not in the list.
+    ''' It sets Timelogger.StopProgram rather than closing anything itself.
     ''' </summary>
     Sub GetText(Optional ByVal Mode As String = "Default")
         UserNow = Mode
@@ -850,6 +847,8 @@ Public Class EventsText
             If IsLanguageValid(Timelogger.Setting.Language) Then
                 ReadXML(Timelogger.Setting.Language)
                 Language = Timelogger.Setting.Language
+            Else
+                ReadXML("English")
             End If
         End If
 

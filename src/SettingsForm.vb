@@ -406,6 +406,9 @@ Public Class SettingsForm
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Dim Text As New EventsText
         Dim Setting As New EventsSettings
+        ' The format that the last saved date was written in, before TimeFormat is replaced below.
+        Dim LastSavedFormat As String = Timelogger.Setting.FormattedDate()
+        Dim LastSaved As Date
         ' The backup and the zip step run before validation, so they happen on every click, even
         ' when CheckOKToSave then fails.
         Setting.BackupSettings()
@@ -457,14 +460,14 @@ Public Class SettingsForm
                 Text.ReadXML(cmbLanguage.Text)
                 Timelogger.SetAllTexts()
                 ' Label text that starts with a digit is taken as "date time", e.g. "2008-11-14
-                ' 08:30" splits into "2008-11-14" and "08:30". Only the first two parts are kept. A
-                ' date that the sv-SE culture cannot read, such as "14/11/2008", is left as it is.
-                ' Empty label text makes Substring throw, and by then the Setting fields above are
-                ' already assigned.
-                If IsNumeric(Timelogger.lblLastSavedText.Text.Substring(0, 1)) AndAlso IsDate(Timelogger.lblLastSavedText.Text.Split(" ")(0)) Then
+                ' 08:30" splits into "2008-11-14" and "08:30". Only the first two parts are kept. The
+                ' date is read in the format it was written in; one that does not fit it is left
+                ' as it is. Empty label text makes Substring throw, and by then the Setting fields
+                ' above are already assigned.
+                If IsNumeric(Timelogger.lblLastSavedText.Text.Substring(0, 1)) AndAlso Date.TryParseExact(Timelogger.lblLastSavedText.Text.Split(" ")(0), LastSavedFormat, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, LastSaved) Then
                     Dim parts As Array = Timelogger.lblLastSavedText.Text.Split(" ")
                     Timelogger.lblLastSavedText.Text = _
-                        Format(CDate(parts(0)), Timelogger.Setting.FormattedDate()).ToString & _
+                        Format(LastSaved, Timelogger.Setting.FormattedDate()).ToString & _
                         " " & parts(1)
                     ' In a .NET format string "/" stands for the culture's date separator, which
                     ' is "-" under the sv-SE culture set in Load. These replaces force the
@@ -689,10 +692,9 @@ Public Class SettingsForm
     End Sub
 
     Private Sub btnBrowse_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
-        FolderBrowserDialog1.ShowDialog()
         ' The dialog instance is reused, so after a cancel SelectedPath still holds the last
-        ' folder picked in this form.
-        If Not FolderBrowserDialog1.SelectedPath = "" Then
+        ' folder picked in this form; only a folder chosen with OK is taken.
+        If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso Not FolderBrowserDialog1.SelectedPath = "" Then
             tbxSaveDirectory.Text = FolderBrowserDialog1.SelectedPath
         End If
     End Sub

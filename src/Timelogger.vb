@@ -21,6 +21,7 @@ Partial Class Timelogger
     Private MouseDownX As Integer
     Private MouseDownY As Integer
     Private MonthsAddedToContext As Boolean = False
+    Private ExitLogged As Boolean = False  'Set by FormClosing, so the Dispose that follows a close logs no second exit.
     Public TheException As New Exception("TimeLogger event triggered")
     Private DefaultSettingsLoaded As Boolean = False
     Public StopProgram As Boolean = False
@@ -75,6 +76,7 @@ Partial Class Timelogger
 
             If EventsFile.CheckXMLDoc() = False Then
                 Me.Dispose()
+                Exit Sub
             End If
 
             If Setting.BackupOnStart = True Then
@@ -109,7 +111,7 @@ Partial Class Timelogger
 
     Private Sub TimeLogger_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim EventsFile As New EventsFile
-        If Setting.LogApplicationExit AndAlso EventsFile.CheckXMLDoc Then
+        If Setting.LogApplicationExit AndAlso Not ExitLogged AndAlso EventsFile.CheckXMLDoc Then
             EventsFile.AddText("TimeLogger exit")
             EventsFile.CreateOutput()
             NotifyIcon1.Dispose()
@@ -131,6 +133,7 @@ Partial Class Timelogger
             EventsFile.AddText("TimeLogger exit")
             EventsFile.CreateOutput()
             NotifyIcon1.Dispose()
+            ExitLogged = True
         End If
 
         EventsFile = Nothing
@@ -396,7 +399,7 @@ Partial Class Timelogger
             End If
             Dim BackUpDate As String = EventsSetting.GetLatestBackup
             If BackUpDate <> "--" Then
-                OpenFileDialog1.FileName = BackUpDate & ".xml"
+                OpenFileDialog1.FileName = "setting_" & BackUpDate & ".xml"
             Else
                 OpenFileDialog1.FileName = ""
             End If
@@ -582,7 +585,8 @@ Partial Class Timelogger
             Dim tmpMonthName As String
             Dim tmpFilenameMonths As String
 
-
+            ' Once for all years, so every year's submenu lists its months oldest first.
+            TempArray.Reverse()
             For Each tmpYear In TempYearArray
                 YearMenuItem = New ToolStripMenuItem(tmpYear)
                 YearMenuItem.Name = Type & tmpYear
@@ -616,7 +620,6 @@ Partial Class Timelogger
                     TXTCurrent.DropDownItems.Add(YearMenuItem)
                 End If
 
-                TempArray.Reverse()
                 For Each tmpFileName In TempArray
                     tmpfilename2 = IO.Path.GetFileName(tmpFileName)
                     tmpFilenameMonths = tmpfilename2.Substring(0, tmpfilename2.LastIndexOf("."))

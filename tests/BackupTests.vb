@@ -53,6 +53,14 @@ Public Class BackupTests
         Boxes = LoadThrough(MainForm.BackupLogfileToolStripMenuItem, NoLog)
         Check(Boxes.Any(Function(b) b.Contains("Not a valid logfile")) AndAlso Boxes.Last().StartsWith("Backup not created"), "a settings file was taken as a log: " & String.Join("; ", Boxes))
         Check(Entries(Now).SequenceEqual({"Restored entry"}), "the log changed")
+
+        ' A backup dated last month rebuilds last month's reports and leaves this month's alone.
+        Dim Earlier As String = Path.Combine(Path.GetTempPath(), "log_" & Now.AddMonths(-1).ToString("yyyyMMdd") & ".xml")
+        System.IO.File.Copy(Saved, Earlier, True)
+        LoadThrough(MainForm.BackupLogfileToolStripMenuItem, Earlier)
+        Dim Pages As String() = {Now.AddMonths(-1).ToString("yyyy-MM") & ".html", Now.ToString("yyyy-MM") & ".html"}.Select(Function(n) System.IO.File.ReadAllText(Path.Combine(LogFolder, n))).ToArray()
+        Check(Pages.All(Function(p) p.TrimEnd().EndsWith("</html>") AndAlso p.IndexOf("</html>") = p.LastIndexOf("</html>")), "the month pages are not closed once each")
+        Check(System.IO.File.ReadAllText(Path.Combine(LogFolder, Now.ToString("yyyy-MM") & ".txt")).Contains("Restored entry"), "this month's txt was overwritten")
     End Sub
 
     Public Sub BackupAndLoadSettings()
@@ -64,7 +72,13 @@ Public Class BackupTests
         Saved.SelectSingleNode("/TimeloggerSettings/Interval/value").InnerText = "99"
         Saved.Save(Backup("setting_", 0))
 
-        Boxes = LoadThrough(MainForm.ToolStripMenuItem4, Backup("setting_", 0))
+        Dim Offered As String = ""
+        Boxes = MessageBoxes(Sub() MainForm.ToolStripMenuItem4.PerformClick(), IsOpen(MainForm.OpenFileDialog1),
+                             Sub()
+                                 Offered = MainForm.OpenFileDialog1.FileName
+                                 Choose(MainForm.OpenFileDialog1, Backup("setting_", 0))()
+                             End Sub)
+        Check(Offered = Path.GetFileName(Backup("setting_", 0)), "the Load dialog offers " & Offered)
         Check(Boxes.Count = 1 AndAlso Boxes(0).StartsWith("Backed up settingsfile loaded"), "the settings backup was refused: " & String.Join("; ", Boxes))
         Check(SavedSetting("Interval") = "99" AndAlso MainForm.Setting.Interval = 99, "the backup's values were not taken")
 

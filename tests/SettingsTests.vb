@@ -40,7 +40,7 @@ Public Class SettingsTests
                        Dialog.tbxAppStart.Text = "8.30"
                        Dialog.cbxWindowColor.SelectedItem = "PaleGreen"
                        Dialog.cbxTXT.Checked = False
-                       Dialog.cbxTimeFormats.Text = "DD/MM/YYYY, 14/11/2008"
+                       Dialog.cbxTimeFormats.Text = "DD/MM/YY, 14/11/08"
                        Dialog.rbtnStartWithWinY.Checked = True
                        Dialog.btnSave.PerformClick()
                    End Sub)
@@ -53,13 +53,14 @@ Public Class SettingsTests
         End Using
         MainForm.tbxLogText.Text = "Chose a date format"
         MainForm.btnSave.PerformClick()
-        Check(MainForm.lblLastSavedText.Text.StartsWith(Now.ToString("dd'/'MM'/'yyyy ")), "last saved: " & MainForm.lblLastSavedText.Text)
+        Check(MainForm.lblLastSavedText.Text.StartsWith(Now.ToString("dd'/'MM'/'yy ")), "last saved: " & MainForm.lblLastSavedText.Text)
 
         InSettings(Sub()
                        Dialog.rbtnStartWithWinN.Checked = True
                        Dialog.btnSave.PerformClick()
                    End Sub)
         Check(Not StartsWithWindows(), "the Run value stays")
+        Check(MainForm.lblLastSavedText.Text.StartsWith(Now.ToString("dd'/'MM'/'yy ")), "saved again, last saved: " & MainForm.lblLastSavedText.Text)
     End Sub
 
     Public Sub WrongTimeIsRefusedAndCancelChangesNothing()
@@ -77,6 +78,32 @@ Public Class SettingsTests
         Check(Red AndAlso StillOpen, "a wrong time was not refused")
         Check(CancelShown, "the dialog hides its Cancel button")
         Check(SavedSetting("Interval") = "30" AndAlso MainForm.Setting.Interval = 30, "cancelled settings were saved")
+    End Sub
+
+    ''' <summary>
+    ''' The start reads the user's Text.xml: an empty first text of a word gives way to a later one,
+    ''' English stands in for a language not in the list, and a word that only the program's own
+    ''' Text.xml (here in two languages) holds is added with its English text.
+    ''' </summary>
+    Public Sub StartReadsUserTexts()
+        Dim Own As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Text.xml")
+        Dim Shipped As String = System.IO.File.ReadAllText(Own)
+        Dim UserTexts As String = Shipped.Replace("<Week><English>Week</English></Week>", "") _
+                                         .Replace("<English>Monday</English>", "<English></English><English>Mo</English>") _
+                                         .Replace("<English>Tuesday</English>", "<English>Tu</English>")
+        Try
+            System.IO.File.WriteAllText(Own, Shipped.Replace("<English>Week</English>", "<English>Week</English><Svenska>Vecka</Svenska>"))
+            Dim Boxes As List(Of String) = MessageBoxes(Sub() StartProgram(Prepare:=Sub() System.IO.File.WriteAllText(Path.Combine(UserFolder, "Text.xml"), UserTexts)))
+            Check(Boxes.Count = 0 AndAlso MainForm.Texts.Monday = "Mo", "Monday: " & MainForm.Texts.Monday & " " & String.Join("; ", Boxes))
+            Dim Doc As New Xml.XmlDocument
+            Doc.Load(Path.Combine(UserFolder, "Text.xml"))
+            Check(Doc.SelectSingleNode("/Text/Texts/Week").InnerXml = "<English>Week</English>", "the added Week: " & Doc.SelectSingleNode("/Text/Texts/Week").InnerXml)
+        Finally
+            System.IO.File.WriteAllText(Own, Shipped)
+        End Try
+        CloseProgram()
+        StartProgram(New Dictionary(Of String, String) From {{"Language", "Klingon"}}, Sub() System.IO.File.WriteAllText(Path.Combine(UserFolder, "Text.xml"), UserTexts))
+        Check(MainForm.Texts.Tuesday = "Tu", "Tuesday: " & MainForm.Texts.Tuesday)
     End Sub
 
     Public Sub EditorSavesTranslationShownOnceChosen()
