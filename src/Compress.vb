@@ -1,6 +1,6 @@
 Imports System.Threading
 Imports System.Globalization
-Imports Ionic.Utils.Zip
+Imports Ionic.Zip
 
 ''' <summary>
 ''' Packs dated backup files ("setting_yyyyMMdd.xml", "log_yyyyMMdd.xml") into Settings.zip or

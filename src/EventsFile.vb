@@ -1,6 +1,6 @@
 Imports System.Xml.Serialization
 Imports System.Xml
-Imports Ionic.Utils.Zip
+Imports Ionic.Zip
 
 Partial Public Class EventsFile
 
