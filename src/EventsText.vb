@@ -11,7 +11,6 @@ Public Class EventsText
 
     ' ------------------------------------------------------------------
     Sub GetAllLanguages()
-        Dim UpperBoundInt As Integer
         Dim AllLangs As New ArrayList
 
         ' ------------------------------------------------------------------
@@ -439,40 +438,6 @@ Public Class EventsText
         Dim MenuTextOpenCurrentText As String
         Dim MenuTextCreateBackup As String
         Dim MenuTextBackupLogfile As String
-        Dim TextMonth As String
-        Dim TextWeek As String
-        Dim TextMonday As String
-        Dim TextTuesday As String
-        Dim TextWednesday As String
-        Dim TextThursday As String
-        Dim TextFriday As String
-        Dim TextSaturday As String
-        Dim TextSunday As String
-        Dim TextMondayShort As String
-        Dim TextTuesdayShort As String
-        Dim TextWednesdayShort As String
-        Dim TextThursdayShort As String
-        Dim TextFridayShort As String
-        Dim TextSaturdayShort As String
-        Dim TextSundayShort As String
-        Dim TextGoToPreviousMonth As String
-        Dim TextGoToCurrentMonth As String
-        Dim TextJanuary As String
-        Dim TextFebruary As String
-        Dim TextMarch As String
-        Dim TextApril As String
-        Dim TextMay As String
-        Dim TextJune As String
-        Dim TextJuly As String
-        Dim TextAugust As String
-        Dim TextSeptember As String
-        Dim TextOctober As String
-        Dim TextNovember As String
-        Dim TextDecember As String
-        Dim TextMonthCurrent As String
-        Dim TextWeekCurrent As String
-        Dim TextMonthNext As String
-        Dim TextWeekNext As String
         Dim TextAppearance As String
         Dim TextBackupLogfile As String
         Dim TextBackupSetting As String
