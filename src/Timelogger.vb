@@ -537,8 +537,8 @@ Partial Class Timelogger
             Next
             TempYearArray.Sort()
             TempYearArray.Reverse()
+            ' Oldest first, so every year's submenu lists its months in order.
             TempArray.Sort()
-            TempArray.Reverse()
 
             Dim YearHeader As New ToolStripMenuItem(Texts.MenuTextOpen)
             Dim TXTCurrent As New ToolStripMenuItem(Texts.MenuTextOpen)
@@ -585,8 +585,6 @@ Partial Class Timelogger
             Dim tmpMonthName As String
             Dim tmpFilenameMonths As String
 
-            ' Once for all years, so every year's submenu lists its months oldest first.
-            TempArray.Reverse()
             For Each tmpYear In TempYearArray
                 YearMenuItem = New ToolStripMenuItem(tmpYear)
                 YearMenuItem.Name = Type & tmpYear
